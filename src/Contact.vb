@@ -19,9 +19,9 @@ Public Class Contact
 	Private nullObject As Object = Missing.Value
 
 	''' <summary>
-	''' Taken once in the constructor. NewContact, SaveContact and DeleteContact do not change
-	''' it, and it is a public field that callers can overwrite, which moves the bound
-	''' GetNextContact stops at.
+	''' Taken once in the constructor. NewContact and SaveContact do not change it, DeleteContact
+	''' lowers it by one when it deletes the item the walk is on, and it is a public field that
+	''' callers can overwrite, which moves the bound GetNextContact stops at.
 	''' </summary>
 	Public ContactsCount As Integer
 
@@ -106,9 +106,15 @@ Public Class Contact
 
 	Public Sub DeleteContact()
 		Try
-			' The current contact still refers to the deleted item afterwards. Select another
-			' one with GetFirstContact, GetNextContact or GetContact before reading properties
-			' again.
+			' When the current contact is the item the walk is on, the items after it move down
+			' by one, so the walk and its bound step back with them and GetNextContact goes on to
+			' the item that followed. The current contact still refers to the deleted item
+			' afterwards. Select another one with GetFirstContact, GetNextContact or GetContact
+			' before reading properties again.
+			If currentContact <= ContactsCount AndAlso contact.EntryID = contacts.Item(currentContact).EntryID Then
+				currentContact = currentContact - 1
+				ContactsCount = ContactsCount - 1
+			End If
 			contact.Delete()
 
 		Catch ex As System.Exception

@@ -108,14 +108,21 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C6_DeleteContactTakesItOutOfTheFolder()
-        Dim c = Open("Ann", "Bob")
+    Public Sub C6_DeleteContactTakesItOutOfTheFolderAndTheWalkGoesOn()
+        Dim c = Open("Ann", "Bob", "Cy")
         Dim annID = c.EntryID
         c.DeleteContact()
         Dim other As New Contact()
-        Assert.Equal(1, other.ContactsCount)
+        Assert.Equal(2, other.ContactsCount)
         Assert.Equal("Bob", other.FirstName)
         Assert.False(other.GetContact(annID))
+        ' The walk goes on from the deleted contact without skipping or running past the end.
+        Dim names As New List(Of String)
+        For i As Integer = 1 To 3
+            c.GetNextContact()
+            names.Add(c.FirstName)
+        Next
+        Assert.Equal({"Bob", "Cy", "Cy"}, names)
         c.Dispose()
     End Sub
 
