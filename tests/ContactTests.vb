@@ -19,6 +19,16 @@ Public Class ContactTests
         Return New Contact()
     End Function
 
+    ' Calls GetNextContact the given number of times and gives the first names it selects.
+    Private Shared Function Walk(ByVal c As Contact, ByVal steps As Integer) As List(Of String)
+        Dim names As New List(Of String)
+        For i As Integer = 1 To steps
+            c.GetNextContact()
+            names.Add(c.FirstName)
+        Next
+        Return names
+    End Function
+
     Friend Shared Function Output(ByVal action As Action) As String
         Dim writer As New StringWriter()
         Dim original = Console.Out
@@ -50,12 +60,7 @@ Public Class ContactTests
     <Fact>
     Public Sub C2_WalkStaysOnLastContact()
         Dim c = Open("Ann", "Bob", "Cy")
-        Dim names As New List(Of String)
-        For i As Integer = 1 To 3
-            c.GetNextContact()
-            names.Add(c.FirstName)
-        Next
-        Assert.Equal({"Bob", "Cy", "Cy"}, names)
+        Assert.Equal({"Bob", "Cy", "Cy"}, Walk(c, 3))
         c.GetFirstContact()
         Assert.Equal("Ann", c.FirstName)
         c.Dispose()
@@ -117,12 +122,7 @@ Public Class ContactTests
         Assert.Equal("Bob", other.FirstName)
         Assert.False(other.GetContact(annID))
         ' The walk goes on from the deleted contact without skipping or running past the end.
-        Dim names As New List(Of String)
-        For i As Integer = 1 To 3
-            c.GetNextContact()
-            names.Add(c.FirstName)
-        Next
-        Assert.Equal({"Bob", "Cy", "Cy"}, names)
+        Assert.Equal({"Bob", "Cy", "Cy"}, Walk(c, 3))
         c.Dispose()
     End Sub
 
