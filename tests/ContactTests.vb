@@ -48,7 +48,7 @@ Public Class ContactTests
     End Property
 
     <Fact>
-    Public Sub C1_OpenSelectsFirstContactAndDisposeLogsOff()
+    Public Sub OpenSelectsFirstContactAndDisposeLogsOff()
         Dim c = Open("Ann", "Bob")
         Assert.True(Session.LoggedOn)
         Assert.Equal(2, c.ContactsCount)
@@ -58,7 +58,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C2_WalkStaysOnLastContact()
+    Public Sub WalkStaysOnLastContact()
         Dim c = Open("Ann", "Bob", "Cy")
         Assert.Equal({"Bob", "Cy", "Cy"}, Walk(c, 3))
         c.GetFirstContact()
@@ -67,7 +67,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C3_GetContactSelectsByEntryIDAndKeepsCurrentOnUnknownID()
+    Public Sub GetContactSelectsByEntryIDAndKeepsCurrentOnUnknownID()
         Dim c = Open("Ann", "Bob")
         Dim annID = c.EntryID
         c.GetNextContact()
@@ -79,7 +79,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C4_NewContactJoinsFolderOnSave()
+    Public Sub NewContactJoinsFolderOnSave()
         Dim c = Open("Ann")
         c.NewContact()
         c.FirstName = "Bob"
@@ -94,7 +94,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C5_FieldsReadBackFromTheItem()
+    Public Sub FieldsReadBackFromTheItem()
         Dim c = Open("Ann")
         c.HomeAddressCity = "Lyon"
         c.Sensitivity = "2"
@@ -113,7 +113,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C6_DeleteContactTakesItOutOfTheFolderAndTheWalkGoesOn()
+    Public Sub DeleteContactTakesItOutOfTheFolderAndTheWalkGoesOn()
         Dim c = Open("Ann", "Bob", "Cy")
         Dim annID = c.EntryID
         c.DeleteContact()
@@ -127,7 +127,7 @@ Public Class ContactTests
     End Sub
 
     <Fact>
-    Public Sub C7_ShowContactsWritesTheFolder()
+    Public Sub ShowContactsWritesTheFolder()
         Dim c = Open("Ann", "Bob")
         Dim shown = Output(AddressOf c.ShowContacts)
         Assert.Contains("Ann", shown)

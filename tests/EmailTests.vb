@@ -1,6 +1,6 @@
 Public Class EmailTests
     <Fact>
-    Public Sub E1_ShowDisplaysTheComposedMail()
+    Public Sub ShowDisplaysTheComposedMail()
         Dim mail As New Email()
         mail.Recipient = "ann@example.org"
         mail.CC = "bob@example.org"
@@ -17,7 +17,7 @@ Public Class EmailTests
     End Sub
 
     <Fact>
-    Public Sub E2_AttachFileAttachesAndSkipsEmptyName()
+    Public Sub AttachFileAttachesAndSkipsEmptyName()
         Dim file = Path.GetTempFileName()
         Dim mail As New Email()
         mail.AttachFile(file)
